@@ -18,7 +18,7 @@ Module modSubFunction
             strArrayFormat(0) = ""
             strArrayFormat(1) = ""
             strArrayFormat(2) = ""
-            strArrayFormat(3) = "\\###,###,###"
+            strArrayFormat(3) = "\\###,###,##0"
 
             Control_Listview.myInitListItem(lvHistory, gl_iHistoryData, gl_strHistoryData, strArrayFormat)
 
