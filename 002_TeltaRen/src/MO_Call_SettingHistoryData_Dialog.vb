@@ -42,6 +42,7 @@ Public Class MO_Call_SettingHistoryData_Dialog
         gl_iHistoryData = FileIO.myReadTextData(strMsgFilePath, gl_strHistoryData, gl_strErrorInfo)
 
         frmHis.ShowDialog()
+        frmHis.Dispose()
 
         ' Returns whatever the dialog left in the shared history array.
         strResult = gl_strHistoryData

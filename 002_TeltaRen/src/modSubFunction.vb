@@ -63,7 +63,7 @@ Next_Candidate:
         ' Set Latest Data
         gl_strCandidateData = Nothing
         ReDim gl_strCandidateData(lvNew.Items.Count - 1)
-        gl_iCandidateData = lvNew.Items.Count
+        gl_iCandidateData = lvNew.Items.Count - 1
 
         For i = 0 To lvNew.Items.Count - 1
             gl_strCandidateData(i) = lvNew.Items(i).Text & "," & lvNew.Items(i).SubItems(1).Text & "," & lvNew.Items(i).SubItems(2).Text & "," & lvNew.Items(i).SubItems(3).Text
