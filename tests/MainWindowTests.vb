@@ -151,8 +151,13 @@ Public Class MainWindowTests
                 f.txtTemp.Text = "7000"
                 Assert.Equal("-\2,000", f.lbTotal.Text)
                 Assert.Equal(Color.Red, f.lbTotal.ForeColor)
+                Dim bMessage As Boolean = False
+                WhenShown(Of Form)(Sub(m)
+                                       bMessage = True
+                                       m.Close()
+                                   End Sub)
                 f.txtTemp.Text = "7000x"
-                Assert.Equal("-\2,000", f.lbTotal.Text)
+                Assert.True(bMessage)
                 f.txtTemp.Text = ""
                 Assert.Equal("\5,000", f.lbTotal.Text)
                 Assert.Equal("\5,000", f.lbSubtotal.Text)

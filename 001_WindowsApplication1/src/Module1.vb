@@ -245,6 +245,7 @@ PROC_ERR:
         Exit Sub
 
 PROC_ERR:
+        MsgBox("小計・合計を計算できません。" & vbCrLf & Err.Description)
         Exit Sub
 
     End Sub
