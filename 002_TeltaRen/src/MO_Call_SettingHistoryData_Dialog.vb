@@ -20,7 +20,6 @@ Public Class MO_Call_SettingHistoryData_Dialog
     Public Function MO_Call_Dialog(ByVal NewData() As String, ByVal HistoryFilePath As String, ByVal HistoryFileName As String) As String()
 
         Dim frmHis As New frmHistory
-        Dim strResult() As String = Nothing
 
         gl_strFilePath = HistoryFilePath
         gl_strFileName = HistoryFileName
@@ -45,9 +44,7 @@ Public Class MO_Call_SettingHistoryData_Dialog
         frmHis.Dispose()
 
         ' Returns whatever the dialog left in the shared history array.
-        strResult = gl_strHistoryData
-
-        Return strResult
+        Return gl_strHistoryData
 
     End Function
 

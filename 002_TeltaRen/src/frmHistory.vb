@@ -127,19 +127,15 @@ Public Class frmHistory
     Private Sub cmdHistory_Up_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHistory_Up.Click
         '----- 交通費精算(Sample) - 選択状態の項目を上に移動する場合 -----
         Dim i As Integer
-        Dim lvTemp As New Windows.Forms.ListView
 
-        ' 処理対象の保持
-        lvTemp = lvHistory_Reg
-
-        With lvTemp
+        With lvHistory_Reg
 
             ' 項目がない場合
             If .Items.Count = 0 Then Exit Sub
 
             ' MultiSelect is off, so at most one row is selected, and the loop stops at the first
             ' one found.
-            If CBool(.Items(0).Selected) Then
+            If .Items(0).Selected Then
                 ' 最初の位置の場合
                 Exit Sub
             End If
@@ -182,18 +178,14 @@ Public Class frmHistory
     Private Sub cmdHistory_Down_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHistory_Down.Click
         '----- 交通費精算(Sample) - 選択状態の項目を下に移動する場合 -----
         Dim i As Integer
-        Dim lvTemp As New Windows.Forms.ListView
 
-        ' 処理対象の保持
-        lvTemp = lvHistory_Reg
-
-        With lvTemp
+        With lvHistory_Reg
 
             ' 項目がない場合
             If .Items.Count = 0 Then Exit Sub
 
             ' 最後の位置の場合
-            If CBool(.Items(.Items.Count - 1).Selected) Then Exit Sub
+            If .Items(.Items.Count - 1).Selected Then Exit Sub
 
             If .SelectedItems.Count = 0 Then
                 ' 選択されていない場合
