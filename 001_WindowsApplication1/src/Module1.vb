@@ -218,19 +218,19 @@ PROC_ERR:
                 frmMain.lbSubtotal.Text = Change_Money_Strings(SubTotal, True)
             End If
 
-            Dim ImportCost As Integer
+            Dim Advance As Integer
             'Totalの計算
             Dim Total As Integer
 
             ' An empty deduction counts as 0. For example, a subtotal of 5000 with a deduction of
             ' 7000 gives -2000, shown in red.
             If frmMain.txtTemp.Text = Nothing Then
-                ImportCost = 0
+                Advance = 0
             Else
-                ImportCost = CInt(frmMain.txtTemp.Text)
+                Advance = CInt(frmMain.txtTemp.Text)
             End If
 
-            Total = SubTotal - ImportCost
+            Total = SubTotal - Advance
 
             If Total >= 0 Then
                 frmMain.lbTotal.ForeColor = Color.Black
@@ -253,7 +253,7 @@ PROC_ERR:
     ''' -----------------------------------------------------------------------------------------
     ''' 機能：表示明細数により、「追加」ボタンの表示を制御する
     ''' -----------------------------------------------------------------------------------------
-    Public Sub lvMian_Num_Check()
+    Public Sub lvMain_Num_Check()
 
         With frmMain.lvMain
 

@@ -13,7 +13,7 @@ Public Class frmMain
         myInitListItem(lvMain, iLineNum, strData, strFormat)
 
         Display_SubtotalAndTotal()
-        lvMian_Num_Check()
+        lvMain_Num_Check()
         Enable_Check_Button()
     End Sub
 
@@ -45,7 +45,7 @@ Public Class frmMain
         End If
 
         Display_SubtotalAndTotal()
-        lvMian_Num_Check()
+        lvMain_Num_Check()
         Enable_Check_Button()
     End Sub
 
@@ -70,7 +70,7 @@ Public Class frmMain
         Next
 
         Display_SubtotalAndTotal()
-        lvMian_Num_Check()
+        lvMain_Num_Check()
         Enable_Check_Button()
     End Sub
 
