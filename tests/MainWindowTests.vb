@@ -158,6 +158,7 @@ Public Class MainWindowTests
                                    End Sub)
                 f.txtTemp.Text = "7000x"
                 Assert.True(bMessage)
+                Assert.Equal("-\2,000", f.lbTotal.Text)
                 f.txtTemp.Text = ""
                 Assert.Equal("\5,000", f.lbTotal.Text)
                 Assert.Equal("\5,000", f.lbSubtotal.Text)
